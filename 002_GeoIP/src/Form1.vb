@@ -1,0 +1,15 @@
+Imports System.Net.Dns 'Win bibliothek
+Public Class Form1
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+
+
+        ' Binding and address come from the client endpoint named GeoIPServiceSoap in the
+        ' application configuration.
+        Dim Client1 As New GeoIPS.GeoIPServiceSoapClient("GeoIPServiceSoap")
+        Dim GetIP As String = TextBox1.Text
+        Label6.Text = GetHostEntry(GetIP).HostName 'Host wird zugewiesen
+        Label7.Text = Client1.GetGeoIP(GetIP).CountryName
+        Label8.Text = Client1.GetGeoIP(GetIP).CountryCode
+
+    End Sub
+End Class

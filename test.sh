@@ -1,0 +1,11 @@
+#!/bin/bash
+# Builds every project and runs all tests under Mono and Xvfb, with the stand-in servers that the
+# tests need: stubs/geoip on port 8090 and stubs/reportserver on port 80 (so run it as root).
+set -e
+cd "$(dirname "$0")"
+dotnet build BackEnd.slnx
+node stubs/geoip/server.js & node stubs/reportserver/server.js &
+trap 'kill $(jobs -p)' EXIT
+timeout 30 bash -c 'until curl -s localhost:8090 >/dev/null && curl -s localhost:80 >/dev/null; do sleep 0.2; done'
+xvfb-run -a mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+  */tests/bin/Debug/net48/*.Tests.dll -parallel none

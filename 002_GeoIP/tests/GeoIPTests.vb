@@ -3,6 +3,7 @@ Public Class GeoIPTests
 
     <Xunit.Fact>
     Public Sub CheckIPShowsHostNameCountryNameAndCode()
+        WindowsFormsSynchronizationContext.AutoInstall = False ' as My.MyApplication.OnInitialize does
         Using form As New Global.GeoIP.Form1()
             form.Show()
             form.Controls("TextBox1").Text = "8.8.8.8"

@@ -23,7 +23,7 @@ Public Class RenderTests
                 rows.Add(String.Join(",", Enumerable.Range(0, reader.FieldCount).Select(Function(i) Convert.ToString(reader.GetValue(i), Globalization.CultureInfo.InvariantCulture))))
             End While
         End Using
-        Xunit.Assert.Equal(System.IO.File.ReadAllLines(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/reportserver/reports/AdventureWorks Sample Reports/Customers_Near_Stores.csv")), rows)
+        Xunit.Assert.Equal(System.IO.File.ReadAllLines(System.IO.Path.Combine(System.IO.Path.GetDirectoryName(GetType(RenderTests).Assembly.Location), "../../../../../stubs/reportserver/reports/AdventureWorks Sample Reports/Customers_Near_Stores.csv")), rows)
     End Sub
 
     <Xunit.Fact>

@@ -158,6 +158,8 @@ namespace galvizo.Beispiele.ReportingServices
             gr.DrawLine(outlinePen2, xMitte, 1.0F, xMitte, h-1);
 
             backBrush.Dispose();
+            outlinePen.Dispose();
+            outlinePen2.Dispose();
 
         }
 

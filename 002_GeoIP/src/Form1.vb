@@ -7,9 +7,16 @@ Public Class Form1
         ' application configuration.
         Dim Client1 As New GeoIPS.GeoIPServiceSoapClient("GeoIPServiceSoap")
         Dim GetIP As String = TextBox1.Text
-        Label6.Text = GetHostEntry(GetIP).HostName 'Host wird zugewiesen
+        Try
+            Label6.Text = GetHostEntry(GetIP).HostName 'Host wird zugewiesen
+        Catch ex As System.Net.Sockets.SocketException
+            Label6.Text = "unbekannt"
+        Catch ex As ArgumentException
+            Label6.Text = "unbekannt"
+        End Try
         Label7.Text = Client1.GetGeoIP(GetIP).CountryName
         Label8.Text = Client1.GetGeoIP(GetIP).CountryCode
+        Client1.Close()
 
     End Sub
 End Class

@@ -16,6 +16,23 @@ Public Class GeoIPTests
         End Using
     End Sub
 
+    <Xunit.Theory>
+    <Xunit.InlineData("999.1.1.1")>
+    <Xunit.InlineData("0.0.0.0")>
+    Public Sub AnAddressWhoseHostIsNotFoundShowsUnknownHostAndTheServicesAnswer(address As String)
+        WindowsFormsSynchronizationContext.AutoInstall = False
+        Using form As New Global.GeoIP.Form1()
+            form.Show()
+            form.Controls("TextBox1").Text = address
+
+            CType(form.Controls("Button1"), Button).PerformClick()
+
+            Xunit.Assert.Equal("unbekannt", form.Controls("Label6").Text)
+            Xunit.Assert.Equal("", form.Controls("Label7").Text)
+            Xunit.Assert.Equal("", form.Controls("Label8").Text)
+        End Using
+    End Sub
+
     <Xunit.Fact>
     Public Sub GeoIPContextAnswersTheCallersOwnAddressWhichHasNoCountry()
         Dim answer = New Global.GeoIP.GeoIPS.GeoIPServiceSoapClient("GeoIPServiceSoap").GetGeoIPContext()

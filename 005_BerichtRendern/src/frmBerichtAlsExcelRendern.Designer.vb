@@ -44,7 +44,7 @@ Partial Class frmBerichtAlsExcelRendern
         Me.txtBerichtsName.Name = "txtBerichtsName"
         Me.txtBerichtsName.Size = New System.Drawing.Size(303, 20)
         Me.txtBerichtsName.TabIndex = 1
-        Me.txtBerichtsName.Text = "/AdventureWorks Sample Reports/Customers_Near_Stores "
+        Me.txtBerichtsName.Text = "/AdventureWorks Sample Reports/Customers_Near_Stores"
         '
         'txtAusgabedateiname
         '

@@ -24,10 +24,10 @@ Public Class frmBerichtAlsExcelRendern
         Dim result As Byte() = rs.Render("EXCEL", "", "", "", "", Nothing, Nothing)
 
         'Die Ergebnisse in eine Datei ausgeben
-        Dim stream As System.IO.FileStream = System.IO.File.Create(txtAusgabedateiname.Text)
-        ' File.Create overwrites an existing file.
-        stream.Write(result, 0, result.Length)
-        stream.Close()
+        Using stream As System.IO.FileStream = System.IO.File.Create(txtAusgabedateiname.Text)
+            ' File.Create overwrites an existing file.
+            stream.Write(result, 0, result.Length)
+        End Using
 
         'Den Mauszeiger zurücksetzen
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default

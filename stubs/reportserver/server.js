@@ -13,7 +13,7 @@ const executions = new Map();  // execution id -> path of the loaded report's CS
 
 serve(process.env.PORT || 80, namespace, {
   LoadReport: body => {
-    const report = (field(body, 'Report') || '').trim();
+    const report = field(body, 'Report') || '';
     const file = path.join(__dirname, 'reports', report + '.csv');
     if (!report || !fs.existsSync(file)) throw new Error(`The item '${report}' cannot be found.`);
     const id = crypto.randomUUID();

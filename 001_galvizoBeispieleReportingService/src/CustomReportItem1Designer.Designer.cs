@@ -38,8 +38,8 @@ namespace galvizo.Beispiele.ReportingServices
         {
             get
             {
-                string a = GetCustomProperty("Balkenbreite");
-                return(string.IsNullOrEmpty(a)? "8": a);
+                string storedValue = GetCustomProperty("Balkenbreite");
+                return(string.IsNullOrEmpty(storedValue)? "8": storedValue);
             }
             set
             {
@@ -74,8 +74,8 @@ namespace galvizo.Beispiele.ReportingServices
         {
             get
             {
-                string a = GetCustomProperty("Durchschnitt");
-                return (string.IsNullOrEmpty(a) ? "0": a);
+                string storedValue = GetCustomProperty("Durchschnitt");
+                return (string.IsNullOrEmpty(storedValue) ? "0": storedValue);
             }
             set
             {
@@ -92,8 +92,8 @@ namespace galvizo.Beispiele.ReportingServices
         {
             get
             {
-                string a = GetCustomProperty("Maximum");
-                return (string.IsNullOrEmpty(a) ? "0": a);
+                string storedValue = GetCustomProperty("Maximum");
+                return (string.IsNullOrEmpty(storedValue) ? "0": storedValue);
             }
             set
             {
@@ -110,8 +110,8 @@ namespace galvizo.Beispiele.ReportingServices
         {
             get
             {
-                string a = GetCustomProperty("ValueField");
-                return (string.IsNullOrEmpty(a) ? "": a);
+                string storedValue = GetCustomProperty("ValueField");
+                return (string.IsNullOrEmpty(storedValue) ? "": storedValue);
             }
             set
             {
@@ -141,9 +141,8 @@ namespace galvizo.Beispiele.ReportingServices
         public override void Draw(Graphics gr, Microsoft.ReportDesigner.ReportItemDrawParams dp)
         {
 
-            int w = (int)System.Math.Round((double)base.Width);
-            int h = (int)System.Math.Round((double)base.Height);
-            Color color0 = colorCRI;
+            int w = (int)System.Math.Round(base.Width);
+            int h = (int)System.Math.Round(base.Height);
             int balkenbreite = (int)System.Convert.ToSingle(Balkenbreite);
 
             SolidBrush backBrush = new SolidBrush(base.Style.BackgroundColor.Value.Color);

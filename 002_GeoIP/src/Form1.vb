@@ -5,18 +5,18 @@ Public Class Form1
 
         ' Binding and address come from the client endpoint named GeoIPServiceSoap in the
         ' application configuration.
-        Dim Client1 As New GeoIPS.GeoIPServiceSoapClient("GeoIPServiceSoap")
-        Dim GetIP As String = TextBox1.Text
+        Dim Client As New GeoIPS.GeoIPServiceSoapClient("GeoIPServiceSoap")
+        Dim IPAddress As String = TextBox1.Text
         Try
-            Label6.Text = GetHostEntry(GetIP).HostName 'Host wird zugewiesen
+            Label6.Text = GetHostEntry(IPAddress).HostName 'Host wird zugewiesen
         Catch ex As System.Net.Sockets.SocketException
             Label6.Text = "unbekannt"
         Catch ex As ArgumentException
             Label6.Text = "unbekannt"
         End Try
-        Label7.Text = Client1.GetGeoIP(GetIP).CountryName
-        Label8.Text = Client1.GetGeoIP(GetIP).CountryCode
-        Client1.Close()
+        Label7.Text = Client.GetGeoIP(IPAddress).CountryName
+        Label8.Text = Client.GetGeoIP(IPAddress).CountryCode
+        Client.Close()
 
     End Sub
 End Class

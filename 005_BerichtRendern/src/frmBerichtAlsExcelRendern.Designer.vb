@@ -25,7 +25,7 @@ Partial Class frmBerichtAlsExcelRendern
         Me.btnRender = New System.Windows.Forms.Button()
         Me.txtBerichtsName = New System.Windows.Forms.TextBox()
         Me.txtAusgabedateiname = New System.Windows.Forms.TextBox()
-        Me.lbBerichtsname = New System.Windows.Forms.Label()
+        Me.lblBerichtsname = New System.Windows.Forms.Label()
         Me.lblAusgabedateiname = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
@@ -54,15 +54,15 @@ Partial Class frmBerichtAlsExcelRendern
         Me.txtAusgabedateiname.TabIndex = 2
         Me.txtAusgabedateiname.Text = "C:\Customers_Near_Stores.xls"
         '
-        'lbBerichtsname
+        'lblBerichtsname
         '
-        Me.lbBerichtsname.AutoSize = True
-        Me.lbBerichtsname.BackColor = System.Drawing.SystemColors.Control
-        Me.lbBerichtsname.Location = New System.Drawing.Point(11, 10)
-        Me.lbBerichtsname.Name = "lbBerichtsname"
-        Me.lbBerichtsname.Size = New System.Drawing.Size(121, 13)
-        Me.lbBerichtsname.TabIndex = 3
-        Me.lbBerichtsname.Text = "Berichtsname (mit Pfad):"
+        Me.lblBerichtsname.AutoSize = True
+        Me.lblBerichtsname.BackColor = System.Drawing.SystemColors.Control
+        Me.lblBerichtsname.Location = New System.Drawing.Point(11, 10)
+        Me.lblBerichtsname.Name = "lblBerichtsname"
+        Me.lblBerichtsname.Size = New System.Drawing.Size(121, 13)
+        Me.lblBerichtsname.TabIndex = 3
+        Me.lblBerichtsname.Text = "Berichtsname (mit Pfad):"
         '
         'lblAusgabedateiname
         '
@@ -79,7 +79,7 @@ Partial Class frmBerichtAlsExcelRendern
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(460, 90)
         Me.Controls.Add(Me.lblAusgabedateiname)
-        Me.Controls.Add(Me.lbBerichtsname)
+        Me.Controls.Add(Me.lblBerichtsname)
         Me.Controls.Add(Me.txtAusgabedateiname)
         Me.Controls.Add(Me.txtBerichtsName)
         Me.Controls.Add(Me.btnRender)
@@ -92,7 +92,7 @@ Partial Class frmBerichtAlsExcelRendern
     Friend WithEvents btnRender As System.Windows.Forms.Button
     Friend WithEvents txtBerichtsName As System.Windows.Forms.TextBox
     Friend WithEvents txtAusgabedateiname As System.Windows.Forms.TextBox
-    Friend WithEvents lbBerichtsname As System.Windows.Forms.Label
+    Friend WithEvents lblBerichtsname As System.Windows.Forms.Label
     Friend WithEvents lblAusgabedateiname As System.Windows.Forms.Label
 
 End Class

@@ -11,14 +11,13 @@ Public Class frmBerichtAlsExcelRendern
         'Den Webdienst starten und eine Sitzung anmelden
         Dim rs As New MeinBerichtsserver.ReportExecutionService()
         ' LoadReport must run before Render, which renders the report loaded on this proxy.
-        Dim ei As New BerichtRendern.MeinBerichtsserver.ExecutionInfo()
 
 
         'Den aktuellen Windowsbenutzer als Anmeldeinformation verwenden
         rs.Credentials = System.Net.CredentialCache.DefaultCredentials
 
         'Den Bericht laden
-        ei = rs.LoadReport(txtBerichtsName.Text, Nothing)
+        rs.LoadReport(txtBerichtsName.Text, Nothing)
 
         'Den Bericht ausgeben
         Dim result As Byte() = rs.Render("EXCEL", "", "", "", "", Nothing, Nothing)
